@@ -194,31 +194,31 @@ Public Class AdvancedSettingsForm
     ''' </summary>
     Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
         'B1,B2,B3,BB,LDO2,LDO3,LDO4
-        Dim index As Byte
+        Dim RegisterValue As Byte
         Dim SettingsText As String
 
         If ComboBox1.SelectedIndex = 0 Then
             ' The old field must be cleared before the new code is OR-ed in. OR alone would keep a
             ' 1 from an earlier setting, e.g. C5 Or 40 stays C5 instead of becoming 45.
-            index = Convert.ToByte(D35891.B1DTV1writeBox.Text, 16) And dvdt1nsmask
+            RegisterValue = Convert.ToByte(D35891.B1DTV1writeBox.Text, 16) And dvdt1nsmask
         ElseIf ComboBox1.SelectedIndex = 1 Then
-            index = Convert.ToByte(D35891.B1DTV1writeBox.Text, 16) And dvdt1nsmask
-            index = index Or dvdt2nsmask
+            RegisterValue = Convert.ToByte(D35891.B1DTV1writeBox.Text, 16) And dvdt1nsmask
+            RegisterValue = RegisterValue Or dvdt2nsmask
         ElseIf ComboBox1.SelectedIndex = 2 Then
-            index = Convert.ToByte(D35891.B1DTV1writeBox.Text, 16) And dvdt1nsmask
-            index = index Or dvdt4nsmask
+            RegisterValue = Convert.ToByte(D35891.B1DTV1writeBox.Text, 16) And dvdt1nsmask
+            RegisterValue = RegisterValue Or dvdt4nsmask
         Else ' selectedindex = 3
             ' Both field bits are set here, so no clearing is needed.
-            index = (Convert.ToByte(D35891.B1DTV1writeBox.Text, 16)) Or dvdt8nsmask
+            RegisterValue = (Convert.ToByte(D35891.B1DTV1writeBox.Text, 16)) Or dvdt8nsmask
         End If
 
 
         ' Convert.ToString(x, 16) gives lower-case hex with no leading zero, e.g. &H0A gives "a".
         ' The padding and ToUpper turn it into "0A", the two-digit form shown on the main window.
-        If index < 16 Then
-            SettingsText = "0" & Convert.ToString(index, 16)
+        If RegisterValue < 16 Then
+            SettingsText = "0" & Convert.ToString(RegisterValue, 16)
         Else
-            SettingsText = Convert.ToString(index, 16)
+            SettingsText = Convert.ToString(RegisterValue, 16)
         End If
         D35891.B1DTV1writeBox.Text = SettingsText.ToUpper
     End Sub
@@ -229,296 +229,296 @@ Public Class AdvancedSettingsForm
     ''' the same box.
     ''' </summary>
     Private Sub CheckBox5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox5.Click
-        Dim index As Byte
+        Dim RegisterValue As Byte
         Dim SettingsText As String
 
         If CheckBox5.Checked = True Then
             ' Example: SCR2 = 05 checked gives 85, and unchecking then gives 05 again.
-            index = Convert.ToByte(D35891.SCR2writeBox.Text, 16) Or KeepAliveONmask
+            RegisterValue = Convert.ToByte(D35891.SCR2writeBox.Text, 16) Or KeepAliveONmask
         Else
-            index = Convert.ToByte(D35891.SCR2writeBox.Text, 16) And KeepAliveOFFmask
+            RegisterValue = Convert.ToByte(D35891.SCR2writeBox.Text, 16) And KeepAliveOFFmask
         End If
 
-        If index < 16 Then
-            SettingsText = "0" & Convert.ToString(index, 16)
+        If RegisterValue < 16 Then
+            SettingsText = "0" & Convert.ToString(RegisterValue, 16)
         Else
-            SettingsText = Convert.ToString(index, 16)
+            SettingsText = Convert.ToString(RegisterValue, 16)
         End If
         D35891.SCR2writeBox.Text = SettingsText.ToUpper
     End Sub
 
     Private Sub CheckBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox1.Click
-        Dim index As Byte
+        Dim RegisterValue As Byte
         Dim SettingsText As String
 
         If CheckBox1.Checked = True Then
             ' Example: B1DTV1 = 45 checked gives 65, and unchecking then gives 45 again.
-            index = Convert.ToByte(D35891.B1DTV1writeBox.Text, 16) Or PGOODslewOFFmask
+            RegisterValue = Convert.ToByte(D35891.B1DTV1writeBox.Text, 16) Or PGOODslewOFFmask
         Else
-            index = Convert.ToByte(D35891.B1DTV1writeBox.Text, 16) And PGOODslewONmask
+            RegisterValue = Convert.ToByte(D35891.B1DTV1writeBox.Text, 16) And PGOODslewONmask
         End If
 
-        If index < 16 Then
-            SettingsText = "0" & Convert.ToString(index, 16)
+        If RegisterValue < 16 Then
+            SettingsText = "0" & Convert.ToString(RegisterValue, 16)
         Else
-            SettingsText = Convert.ToString(index, 16)
+            SettingsText = Convert.ToString(RegisterValue, 16)
         End If
         D35891.B1DTV1writeBox.Text = SettingsText.ToUpper
     End Sub
 
     Private Sub CheckBox2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox2.Click
-        Dim index As Byte
+        Dim RegisterValue As Byte
         Dim SettingsText As String
 
         If CheckBox2.Checked = True Then
-            index = Convert.ToByte(D35891.B2DTV1writeBox.Text, 16) Or PGOODslewOFFmask
+            RegisterValue = Convert.ToByte(D35891.B2DTV1writeBox.Text, 16) Or PGOODslewOFFmask
         Else
-            index = Convert.ToByte(D35891.B2DTV1writeBox.Text, 16) And PGOODslewONmask
+            RegisterValue = Convert.ToByte(D35891.B2DTV1writeBox.Text, 16) And PGOODslewONmask
         End If
 
-        If index < 16 Then
-            SettingsText = "0" & Convert.ToString(index, 16)
+        If RegisterValue < 16 Then
+            SettingsText = "0" & Convert.ToString(RegisterValue, 16)
         Else
-            SettingsText = Convert.ToString(index, 16)
+            SettingsText = Convert.ToString(RegisterValue, 16)
         End If
         D35891.B2DTV1writeBox.Text = SettingsText.ToUpper
     End Sub
 
     Private Sub CheckBox3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox3.Click
-        Dim index As Byte
+        Dim RegisterValue As Byte
         Dim SettingsText As String
 
         If CheckBox3.Checked = True Then
-            index = Convert.ToByte(D35891.B3DTV1writeBox.Text, 16) Or PGOODslewOFFmask
+            RegisterValue = Convert.ToByte(D35891.B3DTV1writeBox.Text, 16) Or PGOODslewOFFmask
         Else
-            index = Convert.ToByte(D35891.B3DTV1writeBox.Text, 16) And PGOODslewONmask
+            RegisterValue = Convert.ToByte(D35891.B3DTV1writeBox.Text, 16) And PGOODslewONmask
         End If
 
-        If index < 16 Then
-            SettingsText = "0" & Convert.ToString(index, 16)
+        If RegisterValue < 16 Then
+            SettingsText = "0" & Convert.ToString(RegisterValue, 16)
         Else
-            SettingsText = Convert.ToString(index, 16)
+            SettingsText = Convert.ToString(RegisterValue, 16)
         End If
         D35891.B3DTV1writeBox.Text = SettingsText.ToUpper
     End Sub
 
     Private Sub CheckBox4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox4.Click
-        Dim index As Byte
+        Dim RegisterValue As Byte
         Dim SettingsText As String
 
         If CheckBox4.Checked = True Then
-            index = Convert.ToByte(D35891.L2DTV1writeBox.Text, 16) Or PGOODslewOFFmask
+            RegisterValue = Convert.ToByte(D35891.L2DTV1writeBox.Text, 16) Or PGOODslewOFFmask
         Else
-            index = Convert.ToByte(D35891.L2DTV1writeBox.Text, 16) And PGOODslewONmask
+            RegisterValue = Convert.ToByte(D35891.L2DTV1writeBox.Text, 16) And PGOODslewONmask
         End If
 
-        If index < 16 Then
-            SettingsText = "0" & Convert.ToString(index, 16)
+        If RegisterValue < 16 Then
+            SettingsText = "0" & Convert.ToString(RegisterValue, 16)
         Else
-            SettingsText = Convert.ToString(index, 16)
+            SettingsText = Convert.ToString(RegisterValue, 16)
         End If
         D35891.L2DTV1writeBox.Text = SettingsText.ToUpper
     End Sub
 
     Private Sub CheckBox6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox6.Click
-        Dim index As Byte
+        Dim RegisterValue As Byte
         Dim SettingsText As String
 
         If CheckBox6.Checked = True Then
             ' All seven don't-wait handlers rewrite the whole SCR2 text, so they only keep each
             ' other's bits if SCR2writeBox is not changed between the read and the write.
-            index = Convert.ToByte(D35891.SCR2writeBox.Text, 16) Or B1Dontwaitfor300mVmask
+            RegisterValue = Convert.ToByte(D35891.SCR2writeBox.Text, 16) Or B1Dontwaitfor300mVmask
         Else
-            index = Convert.ToByte(D35891.SCR2writeBox.Text, 16) And B1Waitfor300mVmask
+            RegisterValue = Convert.ToByte(D35891.SCR2writeBox.Text, 16) And B1Waitfor300mVmask
         End If
 
-        If index < 16 Then
-            SettingsText = "0" & Convert.ToString(index, 16)
+        If RegisterValue < 16 Then
+            SettingsText = "0" & Convert.ToString(RegisterValue, 16)
         Else
-            SettingsText = Convert.ToString(index, 16)
+            SettingsText = Convert.ToString(RegisterValue, 16)
         End If
         D35891.SCR2writeBox.Text = SettingsText.ToUpper
     End Sub
 
     Private Sub CheckBox7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox7.Click
-        Dim index As Byte
+        Dim RegisterValue As Byte
         Dim SettingsText As String
 
         If CheckBox7.Checked = True Then
-            index = Convert.ToByte(D35891.SCR2writeBox.Text, 16) Or B2Dontwaitfor300mVmask
+            RegisterValue = Convert.ToByte(D35891.SCR2writeBox.Text, 16) Or B2Dontwaitfor300mVmask
         Else
-            index = Convert.ToByte(D35891.SCR2writeBox.Text, 16) And B2Waitfor300mVmask
+            RegisterValue = Convert.ToByte(D35891.SCR2writeBox.Text, 16) And B2Waitfor300mVmask
         End If
 
-        If index < 16 Then
-            SettingsText = "0" & Convert.ToString(index, 16)
+        If RegisterValue < 16 Then
+            SettingsText = "0" & Convert.ToString(RegisterValue, 16)
         Else
-            SettingsText = Convert.ToString(index, 16)
+            SettingsText = Convert.ToString(RegisterValue, 16)
         End If
         D35891.SCR2writeBox.Text = SettingsText.ToUpper
     End Sub
 
 
     Private Sub CheckBox8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox8.Click
-        Dim index As Byte
+        Dim RegisterValue As Byte
         Dim SettingsText As String
 
         If CheckBox8.Checked = True Then
-            index = Convert.ToByte(D35891.SCR2writeBox.Text, 16) Or B3Dontwaitfor300mVmask
+            RegisterValue = Convert.ToByte(D35891.SCR2writeBox.Text, 16) Or B3Dontwaitfor300mVmask
         Else
-            index = Convert.ToByte(D35891.SCR2writeBox.Text, 16) And B3Waitfor300mVmask
+            RegisterValue = Convert.ToByte(D35891.SCR2writeBox.Text, 16) And B3Waitfor300mVmask
         End If
 
-        If index < 16 Then
-            SettingsText = "0" & Convert.ToString(index, 16)
+        If RegisterValue < 16 Then
+            SettingsText = "0" & Convert.ToString(RegisterValue, 16)
         Else
-            SettingsText = Convert.ToString(index, 16)
+            SettingsText = Convert.ToString(RegisterValue, 16)
         End If
         D35891.SCR2writeBox.Text = SettingsText.ToUpper
     End Sub
 
     Private Sub CheckBox9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox9.Click
-        Dim index As Byte
+        Dim RegisterValue As Byte
         Dim SettingsText As String
 
         If CheckBox9.Checked = True Then
-            index = Convert.ToByte(D35891.SCR2writeBox.Text, 16) Or BBDontwaitfor300mVMask
+            RegisterValue = Convert.ToByte(D35891.SCR2writeBox.Text, 16) Or BBDontwaitfor300mVMask
         Else
-            index = Convert.ToByte(D35891.SCR2writeBox.Text, 16) And BBWaitfor300mVmask
+            RegisterValue = Convert.ToByte(D35891.SCR2writeBox.Text, 16) And BBWaitfor300mVmask
         End If
 
-        If index < 16 Then
-            SettingsText = "0" & Convert.ToString(index, 16)
+        If RegisterValue < 16 Then
+            SettingsText = "0" & Convert.ToString(RegisterValue, 16)
         Else
-            SettingsText = Convert.ToString(index, 16)
+            SettingsText = Convert.ToString(RegisterValue, 16)
         End If
         D35891.SCR2writeBox.Text = SettingsText.ToUpper
     End Sub
 
     Private Sub CheckBox10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox10.Click
-        Dim index As Byte
+        Dim RegisterValue As Byte
         Dim SettingsText As String
 
         If CheckBox10.Checked = True Then
-            index = Convert.ToByte(D35891.SCR2writeBox.Text, 16) Or LDO2Dontwaitfor300mVMask
+            RegisterValue = Convert.ToByte(D35891.SCR2writeBox.Text, 16) Or LDO2Dontwaitfor300mVMask
         Else
-            index = Convert.ToByte(D35891.SCR2writeBox.Text, 16) And LDO2Waitfor300mVmask
+            RegisterValue = Convert.ToByte(D35891.SCR2writeBox.Text, 16) And LDO2Waitfor300mVmask
         End If
 
-        If index < 16 Then
-            SettingsText = "0" & Convert.ToString(index, 16)
+        If RegisterValue < 16 Then
+            SettingsText = "0" & Convert.ToString(RegisterValue, 16)
         Else
-            SettingsText = Convert.ToString(index, 16)
+            SettingsText = Convert.ToString(RegisterValue, 16)
         End If
         D35891.SCR2writeBox.Text = SettingsText.ToUpper
     End Sub
 
     Private Sub CheckBox11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox11.Click
-        Dim index As Byte
+        Dim RegisterValue As Byte
         Dim SettingsText As String
 
         If CheckBox11.Checked = True Then
-            index = Convert.ToByte(D35891.SCR2writeBox.Text, 16) Or LDO3dontwaitfor300mVMask
+            RegisterValue = Convert.ToByte(D35891.SCR2writeBox.Text, 16) Or LDO3dontwaitfor300mVMask
         Else
-            index = Convert.ToByte(D35891.SCR2writeBox.Text, 16) And LDO3Waitfor300mVmask
+            RegisterValue = Convert.ToByte(D35891.SCR2writeBox.Text, 16) And LDO3Waitfor300mVmask
         End If
 
-        If index < 16 Then
-            SettingsText = "0" & Convert.ToString(index, 16)
+        If RegisterValue < 16 Then
+            SettingsText = "0" & Convert.ToString(RegisterValue, 16)
         Else
-            SettingsText = Convert.ToString(index, 16)
+            SettingsText = Convert.ToString(RegisterValue, 16)
         End If
         D35891.SCR2writeBox.Text = SettingsText.ToUpper
     End Sub
 
     Private Sub CheckBox12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox12.Click
-        Dim index As Byte
+        Dim RegisterValue As Byte
         Dim SettingsText As String
 
         If CheckBox12.Checked = True Then
-            index = Convert.ToByte(D35891.SCR2writeBox.Text, 16) Or LDO4Dontwaitfor300mVMask
+            RegisterValue = Convert.ToByte(D35891.SCR2writeBox.Text, 16) Or LDO4Dontwaitfor300mVMask
         Else
-            index = Convert.ToByte(D35891.SCR2writeBox.Text, 16) And LDO4Waitfor300mVmask
+            RegisterValue = Convert.ToByte(D35891.SCR2writeBox.Text, 16) And LDO4Waitfor300mVmask
         End If
 
-        If index < 16 Then
-            SettingsText = "0" & Convert.ToString(index, 16)
+        If RegisterValue < 16 Then
+            SettingsText = "0" & Convert.ToString(RegisterValue, 16)
         Else
-            SettingsText = Convert.ToString(index, 16)
+            SettingsText = Convert.ToString(RegisterValue, 16)
         End If
         D35891.SCR2writeBox.Text = SettingsText.ToUpper
     End Sub
 
     Private Sub CheckBox13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox13.Click
-        Dim index As Byte
+        Dim RegisterValue As Byte
         Dim SettingsText As String
 
         If CheckBox13.Checked = True Then
             ' Shares L2DTV1 with CheckBox4. Each handler reads the box afresh, so the bit the
             ' other one set is kept.
-            index = Convert.ToByte(D35891.L2DTV1writeBox.Text, 16) Or KeepAliveONmask
+            RegisterValue = Convert.ToByte(D35891.L2DTV1writeBox.Text, 16) Or KeepAliveONmask
         Else
-            index = Convert.ToByte(D35891.L2DTV1writeBox.Text, 16) And KeepAliveOFFmask
+            RegisterValue = Convert.ToByte(D35891.L2DTV1writeBox.Text, 16) And KeepAliveOFFmask
         End If
 
-        If index < 16 Then
-            SettingsText = "0" & Convert.ToString(index, 16)
+        If RegisterValue < 16 Then
+            SettingsText = "0" & Convert.ToString(RegisterValue, 16)
         Else
-            SettingsText = Convert.ToString(index, 16)
+            SettingsText = Convert.ToString(RegisterValue, 16)
         End If
         D35891.L2DTV1writeBox.Text = SettingsText.ToUpper
     End Sub
 
     Private Sub CheckBox14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox14.Click
-        Dim index As Byte
+        Dim RegisterValue As Byte
         Dim SettingsText As String
 
         If CheckBox14.Checked = True Then
-            index = Convert.ToByte(D35891.B3DTV2writeBox.Text, 16) Or KeepAliveONmask
+            RegisterValue = Convert.ToByte(D35891.B3DTV2writeBox.Text, 16) Or KeepAliveONmask
         Else
-            index = Convert.ToByte(D35891.B3DTV2writeBox.Text, 16) And KeepAliveOFFmask
+            RegisterValue = Convert.ToByte(D35891.B3DTV2writeBox.Text, 16) And KeepAliveOFFmask
         End If
 
-        If index < 16 Then
-            SettingsText = "0" & Convert.ToString(index, 16)
+        If RegisterValue < 16 Then
+            SettingsText = "0" & Convert.ToString(RegisterValue, 16)
         Else
-            SettingsText = Convert.ToString(index, 16)
+            SettingsText = Convert.ToString(RegisterValue, 16)
         End If
         D35891.B3DTV2writeBox.Text = SettingsText.ToUpper
     End Sub
 
     Private Sub CheckBox15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox15.Click
-        Dim index As Byte
+        Dim RegisterValue As Byte
         Dim SettingsText As String
 
         If CheckBox15.Checked = True Then
-            index = Convert.ToByte(D35891.B2DTV2writeBox.Text, 16) Or KeepAliveONmask
+            RegisterValue = Convert.ToByte(D35891.B2DTV2writeBox.Text, 16) Or KeepAliveONmask
         Else
-            index = Convert.ToByte(D35891.B2DTV2writeBox.Text, 16) And KeepAliveOFFmask
+            RegisterValue = Convert.ToByte(D35891.B2DTV2writeBox.Text, 16) And KeepAliveOFFmask
         End If
 
-        If index < 16 Then
-            SettingsText = "0" & Convert.ToString(index, 16)
+        If RegisterValue < 16 Then
+            SettingsText = "0" & Convert.ToString(RegisterValue, 16)
         Else
-            SettingsText = Convert.ToString(index, 16)
+            SettingsText = Convert.ToString(RegisterValue, 16)
         End If
         D35891.B2DTV2writeBox.Text = SettingsText.ToUpper
     End Sub
 
     Private Sub CheckBox16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox16.Click
-        Dim index As Byte
+        Dim RegisterValue As Byte
         Dim SettingsText As String
 
         If CheckBox16.Checked = True Then
-            index = Convert.ToByte(D35891.B1DTV2writeBox.Text, 16) Or KeepAliveONmask
+            RegisterValue = Convert.ToByte(D35891.B1DTV2writeBox.Text, 16) Or KeepAliveONmask
         Else
-            index = Convert.ToByte(D35891.B1DTV2writeBox.Text, 16) And KeepAliveOFFmask
+            RegisterValue = Convert.ToByte(D35891.B1DTV2writeBox.Text, 16) And KeepAliveOFFmask
         End If
 
-        If index < 16 Then
-            SettingsText = "0" & Convert.ToString(index, 16)
+        If RegisterValue < 16 Then
+            SettingsText = "0" & Convert.ToString(RegisterValue, 16)
         Else
-            SettingsText = Convert.ToString(index, 16)
+            SettingsText = Convert.ToString(RegisterValue, 16)
         End If
         D35891.B1DTV2writeBox.Text = SettingsText.ToUpper
     End Sub
